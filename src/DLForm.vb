@@ -1,0 +1,5 @@
+Public Class DLForm
+    Inherits Form
+    Public Sub New(ByVal tpFirm As Boolean)
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class ProxyAuth
+    Inherits Form
+End Class

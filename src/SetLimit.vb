@@ -1,0 +1,3 @@
+Public Class SetLimit
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class WifiConfig
+    Inherits Form
+End Class
