@@ -17,6 +17,7 @@ Module RegistrationTests
     'registers a valid entry and the program ends with the activation message
     Public Sub FirstRegistrationRegistersAndEnds()
         Dim output = RunChild("RegistrationTests.FirstRegistration")
+        Expect(True, output.Contains("個人情報保護方針の確認と同意をお願いします。"), "consent asked")
         Expect(True, output.Contains("会社名を入力してください。"), "empty company refused")
         Expect(True, output.Contains("アクティベートを行います。"), "activation message")
         Expect(True, File.ReadAllText(Path.Combine(Bin, "opened-urls.txt")).Contains("privacy_docs.pdf"), "policy opened")
@@ -36,6 +37,7 @@ Module RegistrationTests
             Sub(acc)
                 Expect(47, acc.cmbPref.Items.Count, "prefectures")
                 Expect("北海道", acc.cmbPref.Items(0).ToString())
+                acc.btn_OK.PerformClick()
                 acc.cbAgree.Checked = True
                 acc.btn_OK.PerformClick()
                 Fill(acc, "株式会社テスト")
@@ -47,7 +49,8 @@ Module RegistrationTests
         Throw New Exception("the program did not end")
     End Sub
 
-    'btn_CHANGEUSER: AccForm filled with what is registered, the change saved and shown by MainForm
+    'btn_CHANGEUSER: AccForm filled with what is registered, the survey toggles, Enter moves to the next
+    'field, the change is saved and MainForm shows it
     Public Sub EditUserIsFilledAndSaved()
         UseUnit("EDIT-0001")
         RegisterUser("EDIT-0001", "株式会社編集前")
@@ -56,12 +59,17 @@ Module RegistrationTests
         Dim filled = ""
         OnDialog(Of AccForm)(
             Sub(acc)
-                filled = acc.lblComName.Text & "/" & acc.lblTel.Text & "/" & acc.cbAgree.Visible
+                filled = acc.lblComName.Text & "/" & acc.lblTel.Text & "/" & acc.cbAgree.Visible & "/" & acc.PanelQuestion.Visible
+                acc.btn_DispQuestion.PerformClick()
+                Expect(True, acc.PanelQuestion.Visible, "survey shown")
+                acc.ActiveControl = acc.lblCity
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(acc, {New KeyEventArgs(Keys.Enter)})
+                Expect("lblTel", acc.ActiveControl.Name, "Enter moves on")
                 Fill(acc, "株式会社編集後")
                 acc.btn_OK.PerformClick()
             End Sub)
         f.btn_CHANGEUSER.PerformClick()
-        Expect("株式会社編集前/03-1234-5678/False", filled)
+        Expect("株式会社編集前/03-1234-5678/False/False", filled)
         Expect("株式会社編集後", f.lblCompany.Text)
         Expect(_USER_STATUS.NO_GET_LIMIT, gUserStatus)
         Dim ui As New UserInfo
