@@ -108,8 +108,8 @@ Module Harness
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
         Using p = Process.Start(psi)
+            If Not p.WaitForExit(60000) Then p.Kill()
             Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
             Console.Write(output)
             Expect(0, p.ExitCode, name & " exit code")
             Return output

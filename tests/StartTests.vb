@@ -42,7 +42,8 @@ Module StartTests
     End Sub
 
     Private Sub StartAndExit()
-        UseUnit("START-0001")
+        RegisterUser("START-0003", "株式会社スタート")
+        UseUnit("START-0003")
         Dim f As New MainForm()
         f.Show()
         f.btn_OK.PerformClick()
