@@ -22,6 +22,14 @@ Module http_mod
         Return New JObject(New JProperty("serial", HDM350Info.Serial))
     End Function
 
+    'シリアルを付けて問い合わせ、応答の key の内容を target へ入れる(result が False の場合 False)
+    Private Function GetInto(ByVal api As String, ByVal key As String, ByVal target As Object) As Boolean
+        Dim res = PostServer(api, SerialRequest())
+        If Not res("result").Value(Of Boolean)() Then Return False
+        Newtonsoft.Json.JsonConvert.PopulateObject(res(key).ToString(), target)
+        Return True
+    End Function
+
     '==========================================================================================================
     ' インターネット接続の確認 0:接続あり 2:プロキシ認証が必要 -1:接続なし
     '==========================================================================================================
@@ -83,10 +91,7 @@ Module http_mod
 
     'ユーザ情報の取得(登録がない場合 False)
     Public Function getUserInfoData(ByVal ui As UserInfo) As Boolean
-        Dim res = PostServer("user_info", SerialRequest())
-        If Not res("result").Value(Of Boolean)() Then Return False
-        Newtonsoft.Json.JsonConvert.PopulateObject(res("user").ToString(), ui)
-        Return True
+        Return GetInto("user_info", "user", ui)
     End Function
 
     'ユーザ情報の登録
@@ -107,18 +112,12 @@ Module http_mod
 
     '使用期限・保証期限の取得
     Public Function checkLimitServer() As Boolean
-        Dim res = PostServer("limit", SerialRequest())
-        If Not res("result").Value(Of Boolean)() Then Return False
-        Newtonsoft.Json.JsonConvert.PopulateObject(res("limit").ToString(), gTpLimitInfo)
-        Return True
+        Return GetInto("limit", "limit", gTpLimitInfo)
     End Function
 
     'APS端末のオプション状態の取得
     Public Function checkApsStatus() As Boolean
-        Dim res = PostServer("aps_status", SerialRequest())
-        If Not res("result").Value(Of Boolean)() Then Return False
-        Newtonsoft.Json.JsonConvert.PopulateObject(res("status").ToString(), gAPSStatusInfo)
-        Return True
+        Return GetInto("aps_status", "status", gAPSStatusInfo)
     End Function
 
     '更新ファイル一覧の取得(tpFirm: タブレットファーム)
