@@ -86,7 +86,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub btnOpt_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpt_Click(sender As Object, e As EventArgs) Handles btnOptEU.Click, btnOptDPF.Click, btnOptAIM.Click
         Dim addOptForm = New AddOptForm()
         Select Case sender.name
             Case btnOptEU.Name
