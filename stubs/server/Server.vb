@@ -2,8 +2,9 @@
 'HTTP server on HttpListener, bound to localhost, that answers http_mod's calls on what it is sent and keeps
 'what is registered while it runs. Its files (update sets, manual) lie under data/, served by their path.
 'The licence side (usage limit, password card) always refuses; billing (option status) answers unpaid.
-'Start: mono HDM350Server.exe [prefix, default http://localhost:8350/] [proxy user:pass]
-'With a proxy user it also stands in for a proxy that asks for credentials (407) until they are sent.
+'Start: mono HDM350Server.exe [prefix, default http://localhost:8350/]
+'With ProxyAuthorization set (by a test in its process) it also stands in for a proxy that asks for
+'credentials (407) until they are sent.
 Imports System.Net
 Imports Newtonsoft.Json.Linq
 
@@ -18,9 +19,6 @@ Public Module Server
 
     Sub Main(ByVal args As String())
         Dim prefix = If(args.Length > 0, args(0), "http://localhost:8350/")
-        If args.Length > 1 Then
-            ProxyAuthorization = "Basic " & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(args(1)))
-        End If
         Start(prefix, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"))
         Console.WriteLine("HDM350 server stand-in on " & prefix)
         Threading.Thread.Sleep(Threading.Timeout.Infinite)
