@@ -25,15 +25,6 @@ Module FormsTests
         End Try
     End Sub
 
-    'MainForm started for a registered unit
-    Private Function Start() As MainForm
-        UseUnit("FORMS-0001")
-        RegisterUser("FORMS-0001", "株式会社フォーム")
-        Dim f As New MainForm()
-        f.Show()
-        Return f
-    End Function
-
     'PerformClick does nothing on a hidden button (Panel3, Panel4) under Mono: raise its Click as a click does
     Private Sub Click(ByVal b As Button)
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
@@ -41,7 +32,7 @@ Module FormsTests
 
     'btnWiFi: an empty network name is refused; what is saved in the unit's wifi folder is shown next time
     Public Sub WifiSettingsAreSavedAndShown()
-        Dim f = Start()
+        Dim f = StartMainForm("FORMS-0001", "株式会社フォーム")
         If Directory.Exists(Path.Combine(Bin, "wifi")) Then Directory.Delete(Path.Combine(Bin, "wifi"), True)
         OnDialog(Of WifiConfig)(
             Sub(w)
@@ -65,7 +56,7 @@ Module FormsTests
 
     'btnExtend: an empty card number is refused before sending; the stand-in refuses the card and the form says so
     Public Sub PassCardIsSentAndRefused()
-        Dim f = Start()
+        Dim f = StartMainForm("FORMS-0001", "株式会社フォーム")
         OnDialog(Of SetLimit)(
             Sub(s)
                 s.btn_OK.PerformClick()
@@ -79,7 +70,7 @@ Module FormsTests
 
     'btnOptEU: AddOptForm shows the option; 振込用紙発行 sends the application, which stays unpaid
     Public Sub OptionApplicationIsSent()
-        Dim f = Start()
+        Dim f = StartMainForm("FORMS-0001", "株式会社フォーム")
         Dim softName = ""
         OnDialog(Of AddOptForm)(
             Sub(opt)

@@ -129,6 +129,15 @@ Module Harness
         Expect(True, RegistUserInfo(ui, False), "user registration")
     End Sub
 
+    'MainForm started for the unit of a registered user
+    Public Function StartMainForm(ByVal serial As String, ByVal comName As String) As MainForm
+        UseUnit(serial)
+        RegisterUser(serial, comName)
+        Dim f As New MainForm()
+        f.Show()
+        Return f
+    End Function
+
     Public Sub Expect(ByVal expected As Object, ByVal actual As Object, Optional ByVal what As String = "")
         If Not Object.Equals(expected, actual) Then
             Throw New Exception(what & " expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")

@@ -5,18 +5,10 @@ Imports System.Reflection
 Module HostTests
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    Private Function StartMainForm(ByVal serial As String) As MainForm
-        UseUnit(serial)
-        RegisterUser(serial, "株式会社ホスト")
-        Dim f As New MainForm()
-        f.Show()
-        Return f
-    End Function
-
     'btnManual: Mono's save dialog (a DialogForm whose owner is the SaveFileDialog) answered with a file,
     'the manual is downloaded there (stubs/MonoNetwork.vb)
     Public Sub ManualIsSavedWhereChosen()
-        Dim f = StartMainForm("MAN-0001")
+        Dim f = StartMainForm("MAN-0001", "株式会社ホスト")
         Dim saved = Path.Combine(Path.GetTempPath(), "hdm350-manual-test.pdf")
         File.Delete(saved)
         Dim answer As New Timer With {.Interval = 100}
@@ -38,7 +30,7 @@ Module HostTests
 
     'WM_DEVICECHANGE: the drive taken again on a thread, "" under Mono (no WMI)
     Public Sub DeviceChangeTakesDriveAgain()
-        Dim f = StartMainForm("USB-0001")
+        Dim f = StartMainForm("USB-0001", "株式会社ホスト")
         Expect(False, USB_TPBOX_DRIVE = "", "drive at start")
         Dim m = Message.Create(f.Handle, usb_drive.WM_DEVICECHANGE, IntPtr.Zero, IntPtr.Zero)
         GetType(MainForm).GetMethod("WndProc", Flags).Invoke(f, New Object() {m})
@@ -66,7 +58,7 @@ Module HostTests
         Dim version = HDM350Server.Server.Data("version")
         HDM350Server.Server.Data("version") = "99.0.0.0"
         Try
-            Dim f = StartMainForm("VER-0001")
+            Dim f = StartMainForm("VER-0001", "株式会社ホスト")
             Expect("HDM350Downloader.exe が見つかりません", String.Join("|", Messages))
             Expect("VER-0001", f.lblSerial.Text)
         Finally

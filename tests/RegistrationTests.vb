@@ -52,10 +52,7 @@ Module RegistrationTests
     'btn_CHANGEUSER: AccForm filled with what is registered, the survey toggles, Enter moves to the next
     'field, the change is saved and MainForm shows it
     Public Sub EditUserIsFilledAndSaved()
-        UseUnit("EDIT-0001")
-        RegisterUser("EDIT-0001", "株式会社編集前")
-        Dim f As New MainForm()
-        f.Show()
+        Dim f = StartMainForm("EDIT-0001", "株式会社編集前")
         Dim filled = ""
         OnDialog(Of AccForm)(
             Sub(acc)

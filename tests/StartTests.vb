@@ -1,10 +1,7 @@
 'The start sequence (MainForm_Load → appInitialize) against the server stand-in
 Module StartTests
     Public Sub StartShowsUnitUserAndLimits()
-        UseUnit("START-0001")
-        RegisterUser("START-0001", "株式会社スタート")
-        Dim f As New MainForm()
-        f.Show()
+        Dim f = StartMainForm("START-0001", "株式会社スタート")
         Expect("START-0001", f.lblSerial.Text)
         Expect("AB12CD34", f.lblPass.Text)
         Expect("株式会社スタート", f.lblCompany.Text)
