@@ -66,11 +66,15 @@ Module Harness
     'Stand-in for the desktop's URL handler, as the README's start makes it
     Private Sub MakeUrlHandler()
         Dim dir = Path.Combine(Path.GetTempPath(), "hdm350-urls")
-        Dim handler = Path.Combine(dir, "https:/www.vendor.example/hdm_bin/privacy_docs.pdf")
-        Directory.CreateDirectory(Path.GetDirectoryName(handler))
-        File.WriteAllText(handler, "#!/bin/sh" & vbLf & "echo ""$0"" >> """ & Bin & "opened-urls.txt""" & vbLf)
-        Process.Start("chmod", "+x """ & handler & """").WaitForExit()
+        MakeScript(Path.Combine(dir, "https:/www.vendor.example/hdm_bin/privacy_docs.pdf"), "echo ""$0"" >> """ & Bin & "opened-urls.txt""")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    'An executable shell script that runs the line given (the stand-ins that the README's start lays)
+    Public Sub MakeScript(ByVal file As String, ByVal line As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & line & vbLf)
+        Process.Start("chmod", "+x """ & file & """").WaitForExit()
     End Sub
 
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick

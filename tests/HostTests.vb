@@ -53,18 +53,36 @@ Module HostTests
     End Sub
 
     'A newer version on the server without HDM350Downloader.exe is reported and the start goes on;
+    'with the downloader stand-in in the working folder it is started and the program ends;
     'no answer to the version check ends the program
     Public Sub NewerVersionOrNoAnswer()
         Dim version = HDM350Server.Server.Data("version")
+        Dim downloader = Path.GetFullPath("HDM350Downloader.exe")
+        Dim args = Path.GetFullPath("downloader-args.txt")
         HDM350Server.Server.Data("version") = "99.0.0.0"
         Try
             Dim f = StartMainForm("VER-0001", "株式会社ホスト")
             Expect("HDM350Downloader.exe が見つかりません", String.Join("|", Messages))
             Expect("VER-0001", f.lblSerial.Text)
+            MakeScript(downloader, "echo ""$*"" >> """ & args & """")
+            RunChild("HostTests.NewerVersion")
+            Dim until = Date.Now.AddSeconds(10)
+            While Not File.Exists(args) AndAlso Date.Now < until
+                Threading.Thread.Sleep(100)
+            End While
+            Expect("v=1.0.0 TST" & vbLf, File.ReadAllText(args))
         Finally
             HDM350Server.Server.Data("version") = version
+            File.Delete(downloader)
+            File.Delete(args)
         End Try
         Expect(True, RunChild("HostTests.NoAnswer").Contains("サーバーからの応答がありません。"), "no answer")
+    End Sub
+
+    Private Sub NewerVersion()
+        Dim f As New MainForm()
+        f.Show()
+        Throw New Exception("the program did not end")
     End Sub
 
     Private Sub NoAnswer()
