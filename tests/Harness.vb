@@ -142,6 +142,14 @@ Module Harness
         Return f
     End Function
 
+    'Waits up to 10 s for what another thread or process does
+    Public Sub WaitUntil(ByVal done As Func(Of Boolean))
+        Dim until = Date.Now.AddSeconds(10)
+        While Not done() AndAlso Date.Now < until
+            Threading.Thread.Sleep(100)
+        End While
+    End Sub
+
     Public Sub Expect(ByVal expected As Object, ByVal actual As Object, Optional ByVal what As String = "")
         If Not Object.Equals(expected, actual) Then
             Throw New Exception(what & " expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")

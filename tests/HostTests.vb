@@ -34,10 +34,7 @@ Module HostTests
         Expect(False, USB_TPBOX_DRIVE = "", "drive at start")
         Dim m = Message.Create(f.Handle, usb_drive.WM_DEVICECHANGE, IntPtr.Zero, IntPtr.Zero)
         GetType(MainForm).GetMethod("WndProc", Flags).Invoke(f, New Object() {m})
-        Dim until = Date.Now.AddSeconds(10)
-        While USB_TPBOX_DRIVE <> "" AndAlso Date.Now < until
-            Threading.Thread.Sleep(100)
-        End While
+        WaitUntil(Function() USB_TPBOX_DRIVE = "")
         Expect("", USB_TPBOX_DRIVE)
     End Sub
 
@@ -66,10 +63,7 @@ Module HostTests
             Expect("VER-0001", f.lblSerial.Text)
             MakeScript(downloader, "echo ""$*"" >> """ & args & """")
             RunChild("HostTests.NewerVersion")
-            Dim until = Date.Now.AddSeconds(10)
-            While Not File.Exists(args) AndAlso Date.Now < until
-                Threading.Thread.Sleep(100)
-            End While
+            WaitUntil(Function() File.Exists(args))
             Expect("v=1.0.0 TST" & vbLf, File.ReadAllText(args))
         Finally
             HDM350Server.Server.Data("version") = version
