@@ -22,7 +22,11 @@ Public Class AccForm
         ' Must run before getInfoData, because the saved prefecture is selected by searching the
         ' items loaded here.
         getMastData()
-        getInfoData()
+        Try
+            getInfoData()
+        Catch ex As Exception
+            MsgBox("サーバーからの応答がありません。", MsgBoxStyle.Exclamation)
+        End Try
 
         ''-------------------------------------------------------------
         ''画面表示
@@ -102,6 +106,7 @@ Public Class AccForm
 
             End If
         Catch ex As Exception
+            MsgBox("サーバーからの応答がありません。", MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub getInfoData()

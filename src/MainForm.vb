@@ -82,7 +82,11 @@ Public Class MainForm
         saveFileDialog.CheckPathExists = True
 
         If saveFileDialog.ShowDialog = DialogResult.OK Then
-            My.Computer.Network.DownloadFile(HDM350_MANUAL_PDF, saveFileDialog.FileName, "", "", True, 60000, True, FileIO.UICancelOption.DoNothing)
+            Try
+                My.Computer.Network.DownloadFile(HDM350_MANUAL_PDF, saveFileDialog.FileName, "", "", True, 60000, True, FileIO.UICancelOption.DoNothing)
+            Catch ex As Exception
+                MsgBox("サーバーからの応答がありません。", MsgBoxStyle.Exclamation)
+            End Try
         End If
     End Sub
 
@@ -352,23 +356,26 @@ Public Class MainForm
             If Not File.Exists(dllPath) Then
                 Dim url As String = "https://downloads.example/hdm_bin/ICSharpCode.SharpZipLib.dll"
                 Dim webReq As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-                Dim webRes As System.Net.HttpWebResponse = CType(webReq.GetResponse(), System.Net.HttpWebResponse)
-                Dim st As System.IO.Stream = webRes.GetResponseStream()
-                Dim fs As New FileStream(dllPath, FileMode.Create, FileAccess.Write)
-                Dim buff As Byte() = New Byte(1023) {}
-                While True
-                    Dim readSize As Integer = st.Read(buff, 0, buff.Length)
-                    If (readSize = 0) Then
-                        Exit While
-                    End If
-                    fs.Write(buff, 0, readSize)
-                End While
+                Using webRes As System.Net.HttpWebResponse = CType(webReq.GetResponse(), System.Net.HttpWebResponse), _
+                    st As System.IO.Stream = webRes.GetResponseStream(), _
+                    fs As New FileStream(dllPath, FileMode.Create, FileAccess.Write)
+                    Dim buff As Byte() = New Byte(1023) {}
+                    While True
+                        Dim readSize As Integer = st.Read(buff, 0, buff.Length)
+                        If (readSize = 0) Then
+                            Exit While
+                        End If
+                        fs.Write(buff, 0, readSize)
+                    End While
 
-                fs.Close()
-                st.Close()
+                    fs.Close()
+                    st.Close()
+                End Using
             End If
         Catch ex As Exception
-
+            '途中まで書き込んだdllは残さない
+            File.Delete(Path.Combine(GetAppPath(), "ICSharpCode.SharpZipLib.dll"))
+            MsgBox("ICSharpCode.SharpZipLib.dll をダウンロードできません。", MsgBoxStyle.Exclamation)
         End Try
 
 
@@ -468,34 +475,35 @@ Public Class MainForm
         Try
             If IO.File.Exists(filePath) Then
                 '読み込むファイルのオープン
-                Dim sr As New System.IO.StreamReader( _
+                Using sr As New System.IO.StreamReader( _
                     filePath, System.Text.Encoding.Default)
-                'すべて読み込んで出力する
-                Do While sr.Peek() >= 0
-                    Dim pathStr = sr.ReadLine()
-                    ShowCheckDlg(pathStr)
-                    'Trim を複数回掛けないとせっかくの空トリムが効かない場合がある
-                    pathStr = pathStr.Trim()
-                    pathStr = pathStr.Trim(vbCr)
-                    pathStr = pathStr.Trim(vbCrLf)
-                    pathStr = pathStr.Trim(vbLf)
-                    If pathStr <> "" Then
+                    'すべて読み込んで出力する
+                    Do While sr.Peek() >= 0
+                        Dim pathStr = sr.ReadLine()
+                        ShowCheckDlg(pathStr)
+                        'Trim を複数回掛けないとせっかくの空トリムが効かない場合がある
+                        pathStr = pathStr.Trim()
+                        pathStr = pathStr.Trim(vbCr)
+                        pathStr = pathStr.Trim(vbCrLf)
+                        pathStr = pathStr.Trim(vbLf)
+                        If pathStr <> "" Then
 
-                        Dim strArray As String() = pathStr.Split("=")
-                        ShowCheckDlg(strArray(1))
-                        Select Case strArray(0).ToLower()
-                            Case "serial"
-                                HDM350Info.Serial = strArray(1)
-                                getSerial = True
-                            Case "pass"
-                                HDM350Info.Pass = strArray(1)
-                                getSerial = True
-                            Case Else
+                            Dim strArray As String() = pathStr.Split("=")
+                            ShowCheckDlg(strArray(1))
+                            Select Case strArray(0).ToLower()
+                                Case "serial"
+                                    HDM350Info.Serial = strArray(1)
+                                    getSerial = True
+                                Case "pass"
+                                    HDM350Info.Pass = strArray(1)
+                                    getSerial = True
+                                Case Else
 
-                        End Select
-                    End If
-                Loop
-                sr.Close()
+                            End Select
+                        End If
+                    Loop
+                    sr.Close()
+                End Using
             End If
 
         Catch ex As Exception

@@ -50,7 +50,7 @@ Module RegistrationTests
     End Sub
 
     'btn_CHANGEUSER: AccForm filled with what is registered, the survey toggles, Enter moves to the next
-    'field, the change is saved and MainForm shows it
+    'field, the change is saved and MainForm shows it; with no answer from the server it still opens
     Public Sub EditUserIsFilledAndSaved()
         Dim f = StartMainForm("EDIT-0001", "株式会社編集前")
         Dim filled = ""
@@ -72,5 +72,10 @@ Module RegistrationTests
         Dim ui As New UserInfo
         Expect(True, getUserInfoData(ui))
         Expect("株式会社編集後", ui.ComName)
+        'No answer from the server: reported, and the form still opens
+        DRAVIRIA_SERVER = "http://localhost:8359/hdm350/"
+        OnDialog(Of AccForm)(Sub(acc) acc.Close())
+        f.btn_CHANGEUSER.PerformClick()
+        Expect(True, Messages.Contains("サーバーからの応答がありません。"), "no answer reported")
     End Sub
 End Module
