@@ -43,11 +43,11 @@ Public Class MainForm
 
     Private Sub btn_CHANGEUSER_Click(sender As Object, e As EventArgs) Handles btn_CHANGEUSER.Click
         '登録情報画面起動
-        Dim accFom = New AccForm()
-        accFom.btn_OK.Text = "ユーザ情報" & vbCrLf & "登録"
-        accFom.lblComment.Text = "HDM350の使用の前に、ユーザ情報の登録を行ってください。"
-        accFom.ShowDialog()
-        accFom.Dispose()
+        Dim accForm = New AccForm()
+        accForm.btn_OK.Text = "ユーザ情報" & vbCrLf & "登録"
+        accForm.lblComment.Text = "HDM350の使用の前に、ユーザ情報の登録を行ってください。"
+        accForm.ShowDialog()
+        accForm.Dispose()
 
         '登録されている状態の場合、登録情報
         If gUserStatus >= 2 Then
@@ -123,7 +123,7 @@ Public Class MainForm
         df.Dispose()
     End Sub
 
-    Private Sub brnWiFi_Click(sender As Object, e As EventArgs) Handles btnWiFi.Click
+    Private Sub btnWiFi_Click(sender As Object, e As EventArgs) Handles btnWiFi.Click
         Dim wifiForm = New WifiConfig()
         wifiForm.ShowDialog()
         wifiForm.Dispose()
@@ -131,9 +131,9 @@ Public Class MainForm
 
     Private Sub btnExtend_Click(sender As Object, e As EventArgs) Handles btnExtend.Click
         'パートナー契約延長申込フォーム起動
-        Dim wifiForm = New SetLimit()
-        wifiForm.ShowDialog()
-        wifiForm.Dispose()
+        Dim setLimitForm = New SetLimit()
+        setLimitForm.ShowDialog()
+        setLimitForm.Dispose()
 
         If getAppLimit() Then
             lblLimit.Text = gTpLimitInfo.START_DATE & " ～ " & gTpLimitInfo.END_DATE
@@ -351,8 +351,8 @@ Public Class MainForm
         End Try
         ' 必要dllファイル検査,ダウンロード ver.1.3.0
         Try
-            Dim appPasss As String = GetAppPath()
-            Dim dllPath As String = Path.Combine(appPasss, "ICSharpCode.SharpZipLib.dll")
+            Dim appPath As String = GetAppPath()
+            Dim dllPath As String = Path.Combine(appPath, "ICSharpCode.SharpZipLib.dll")
             If Not File.Exists(dllPath) Then
                 Dim url As String = "https://downloads.example/hdm_bin/ICSharpCode.SharpZipLib.dll"
                 Dim webReq As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
