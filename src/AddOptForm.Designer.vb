@@ -23,7 +23,7 @@ Partial Class AddOptForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lblSoftName = New System.Windows.Forms.Label()
-        Me.lblComent = New System.Windows.Forms.Label()
+        Me.lblComment = New System.Windows.Forms.Label()
         Me.btn_OK = New System.Windows.Forms.Button()
         Me.btn_CANCEL = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -38,14 +38,14 @@ Partial Class AddOptForm
         Me.lblSoftName.TabIndex = 0
         Me.lblSoftName.Text = "lblSoftName"
         '
-        'lblComent
+        'lblComment
         '
-        Me.lblComent.BackColor = System.Drawing.Color.Transparent
-        Me.lblComent.Location = New System.Drawing.Point(12, 34)
-        Me.lblComent.Name = "lblComent"
-        Me.lblComent.Size = New System.Drawing.Size(376, 52)
-        Me.lblComent.TabIndex = 1
-        Me.lblComent.Text = "lblComent"
+        Me.lblComment.BackColor = System.Drawing.Color.Transparent
+        Me.lblComment.Location = New System.Drawing.Point(12, 34)
+        Me.lblComment.Name = "lblComment"
+        Me.lblComment.Size = New System.Drawing.Size(376, 52)
+        Me.lblComment.TabIndex = 1
+        Me.lblComment.Text = "lblComment"
         '
         'btn_OK
         '
@@ -76,7 +76,7 @@ Partial Class AddOptForm
         Me.ControlBox = False
         Me.Controls.Add(Me.btn_CANCEL)
         Me.Controls.Add(Me.btn_OK)
-        Me.Controls.Add(Me.lblComent)
+        Me.Controls.Add(Me.lblComment)
         Me.Controls.Add(Me.lblSoftName)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
@@ -90,7 +90,7 @@ Partial Class AddOptForm
 
     End Sub
     Friend WithEvents lblSoftName As System.Windows.Forms.Label
-    Friend WithEvents lblComent As System.Windows.Forms.Label
+    Friend WithEvents lblComment As System.Windows.Forms.Label
     Friend WithEvents btn_OK As System.Windows.Forms.Button
     Friend WithEvents btn_CANCEL As System.Windows.Forms.Button
 End Class

@@ -96,18 +96,18 @@ Public Class MainForm
             Case btnOptEU.Name
                 addOptForm.OptType = AddOptForm.OptTypeEnum.EU
                 addOptForm.lblSoftName.Text = "■輸入車ソフト追加申込"
-                addOptForm.lblComent.Text = "輸入車ソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
-                addOptForm.lblComent.Text &= "弊社より、後日振込用紙を送付させていただきます。"
+                addOptForm.lblComment.Text = "輸入車ソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
+                addOptForm.lblComment.Text &= "弊社より、後日振込用紙を送付させていただきます。"
             Case btnOptDPF.Name
                 addOptForm.OptType = AddOptForm.OptTypeEnum.DPF
                 addOptForm.lblSoftName.Text = "■国産トラックDPFソフト追加申込"
-                addOptForm.lblComent.Text = "国産トラックDPFソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
-                addOptForm.lblComent.Text &= "弊社より、後日振込用紙を送付させていただきます。"
+                addOptForm.lblComment.Text = "国産トラックDPFソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
+                addOptForm.lblComment.Text &= "弊社より、後日振込用紙を送付させていただきます。"
             Case btnOptAIM.Name
                 addOptForm.OptType = AddOptForm.OptTypeEnum.AIM
                 addOptForm.lblSoftName.Text = "■エーミングモードソフト追加申込"
-                addOptForm.lblComent.Text = "エーミングモードソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
-                addOptForm.lblComent.Text &= "弊社より、後日振込用紙を送付させていただきます。"
+                addOptForm.lblComment.Text = "エーミングモードソフト追加をご希望のお客様は、振込用紙発行ボタンを押下してください。"
+                addOptForm.lblComment.Text &= "弊社より、後日振込用紙を送付させていただきます。"
         End Select
         addOptForm.ShowDialog()
         addOptForm.Dispose()
