@@ -50,7 +50,7 @@ Public Class MainForm
         accForm.Dispose()
 
         '登録されている状態の場合、登録情報
-        If gUserStatus >= 2 Then
+        If gUserStatus >= _USER_STATUS.NO_GET_LIMIT Then
             'パートナー契約期間取得
             If getAppLimit() Then
                 lblLimit.Text = gTpLimitInfo.START_DATE & " ～ " & gTpLimitInfo.END_DATE
@@ -426,7 +426,7 @@ Public Class MainForm
                 'ユーザ情報の表示
                 checkRegistInfo()
 
-                If gUserStatus >= 2 Then
+                If gUserStatus >= _USER_STATUS.NO_GET_LIMIT Then
                     'パートナー契約期間取得
                     If getAppLimit() Then
                         lblLimit.Text = gTpLimitInfo.START_DATE & " ～ " & gTpLimitInfo.END_DATE
