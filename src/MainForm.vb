@@ -367,9 +367,6 @@ Public Class MainForm
                         End If
                         fs.Write(buff, 0, readSize)
                     End While
-
-                    fs.Close()
-                    st.Close()
                 End Using
             End If
         Catch ex As Exception
@@ -502,7 +499,6 @@ Public Class MainForm
                             End Select
                         End If
                     Loop
-                    sr.Close()
                 End Using
             End If
 
