@@ -102,8 +102,3 @@ End Class
 '利用者
 Public Class m02_user
 End Class
-
-'認証情報
-Public Class Auth_Info
-    Public Admin As String = ""
-End Class

@@ -294,7 +294,6 @@ Public Class MainForm
         HDM350Info = New HDM350_INFO
         gTpLimitInfo = New TP_LIMIT
         gAPSStatusInfo = New APSStatus
-        Dim RegFileData = New Auth_Info
 
         'インターネット接続の確認
         NetStatus = checkWebConnect()
@@ -327,8 +326,6 @@ Public Class MainForm
         LblVer.Text = assVer.ToString()
 
         'DLアプリケーションの再起動
-        Dim status As String = RegFileData.Admin
-
         Try
             '上位バージョンがある場合はDLアプリを起動 ver.1.3.0
             If checkNewHDM350Exe(assVer) = True Then
