@@ -430,8 +430,7 @@ Public Class AccForm
     Private Sub cbAgree_CheckedChanged(sender As Object, e As EventArgs) Handles cbAgree.CheckedChanged
         cbAgreeBox.Checked = cbAgree.Checked
         If cbAgree.Checked Then
-            If LinkAgree.LinkVisited Then
-            Else
+            If Not LinkAgree.LinkVisited Then
                 System.Diagnostics.Process.Start("https://www.vendor.example/hdm_bin/privacy_docs.pdf")
                 LinkAgree.LinkVisited = True
             End If
